@@ -70,4 +70,77 @@ Partial Public Class FrmMain
     Friend WithEvents HSLToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents FiltersToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents InvertToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WwwpelrilincomToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+
+    ''' <summary>
+    ''' The formats in the order of FrmAnalysis's iFormat list and of SaveImageDialog's filter.
+    ''' </summary>
+    Friend ReadOnly _IFormat As Imaging.ImageFormat() = {Imaging.ImageFormat.Bmp, Imaging.ImageFormat.Gif, Imaging.ImageFormat.Jpeg, Imaging.ImageFormat.Png, Imaging.ImageFormat.Tiff}
+    ''' <summary>
+    ''' Quality (1 to 100) of a saved JPEG. FrmJPEGOptions sets it; it starts at its "High" preset.
+    ''' </summary>
+    Friend JpegQuality As Long = 67
+
+    Public Sub New()
+        InitializeComponent()
+
+        ' Nothing is open yet, so every control that needs a picture starts disabled.
+        UpdateRecentFilesList()
+        EnableDisable_ToolBarControls()
+        EnableDisable_UndoRedo()
+    End Sub
+
+#Region "Functions"
+    ''' <summary>
+    ''' Index in _IFormat for a file name's extension, or -1 for any other extension.
+    ''' </summary>
+    Friend Function GetFormatIndex(ByVal _File As String) As Integer
+        Select Case IO.Path.GetExtension(_File).ToLower
+            Case ".bmp" : Return 0
+            Case ".gif" : Return 1
+            Case ".jpg", ".jpeg" : Return 2
+            Case ".png" : Return 3
+            Case ".tif" : Return 4
+        End Select
+        Return -1
+    End Function
+
+    Friend Sub UpdateRecentFilesList()
+        RecentToolStripMenuItem.DropDownItems.Clear()
+        ' RecentFiles keeps the newest entry last, so it is listed backwards.
+        For _Index As Integer = My.Settings.RecentFiles.Count - 1 To 0 Step -1
+            RecentToolStripMenuItem.DropDownItems.Add(My.Settings.RecentFiles(_Index), Nothing, AddressOf RecentFile_Click)
+        Next
+    End Sub
+
+    Friend Sub EnableDisable_UndoRedo()
+        UndoToolStripMenuItem.Enabled = _ImageFile.CanUndo
+        UndoBtn.Enabled = _ImageFile.CanUndo
+        RedoToolStripMenuItem.Enabled = _ImageFile.CanRedo
+        RedoBtn.Enabled = _ImageFile.CanRedo
+    End Sub
+
+    Friend Sub EnableDisable_ToolBarControls()
+        ' ApplyCropBtn and CancelCropBtn are left to the crop view.
+        For Each _Item As ToolStripItem In New ToolStripItem() {SaveToolStripMenuItem, SaveAsToolStripMenuItem, SaveBtn, ImageDetailsToolStripMenuItem,
+                ZoomInToolStripMenuItem, ZoomOutToolStripMenuItem, FitScreenToolStripMenuItem, ZoomInBtn, ZoomOutBtn, ZoomDropDown,
+                CropBtn, ResizeBtn, RotateCCWBtn, RotateCWBtn, Rotate180Btn, FlipHorBtn, FlipVerBtn, ImageAdjustmentsBtn, FiltersBtn,
+                ImageAdjustmentsToolStripMenuItem, FiltersToolStripMenuItem}
+            _Item.Enabled = _ImageFile.IsSet
+        Next
+    End Sub
+
+    Friend Sub OpenImage(ByVal _File As String)
+        _ImageFile.OpenImage(_File, True)
+        EnableDisable_ToolBarControls()
+        EnableDisable_UndoRedo()
+    End Sub
+
+#End Region
+
+#Region "GUI functions - File, Edit, View, Help"
+    Private Sub RecentFile_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        OpenImage(sender.Text)
+    End Sub
+#End Region
 End Class
