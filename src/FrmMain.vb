@@ -106,6 +106,8 @@ Partial Public Class FrmMain
     End Function
 
     Friend Sub UpdateRecentFilesList()
+        ' Setting the list marks it changed, which Mono's settings provider needs to save it on exit.
+        My.Settings.RecentFiles = My.Settings.RecentFiles
         RecentToolStripMenuItem.DropDownItems.Clear()
         ' RecentFiles keeps the newest entry last, so it is listed backwards.
         For _Index As Integer = My.Settings.RecentFiles.Count - 1 To 0 Step -1
@@ -136,11 +138,55 @@ Partial Public Class FrmMain
         EnableDisable_UndoRedo()
     End Sub
 
+    ''' <summary>
+    ''' Writes _Image to _File in the format of _IFormat(_FormatIndex); a JPEG takes JpegQuality.
+    ''' </summary>
+    Friend Sub SaveImage(ByVal _Image As Image, ByVal _File As String, ByVal _FormatIndex As Integer)
+        If _IFormat(_FormatIndex).Equals(Imaging.ImageFormat.Jpeg) Then
+            Dim _EncoderParameters As New Imaging.EncoderParameters(1)
+            _EncoderParameters.Param(0) = New Imaging.EncoderParameter(Imaging.Encoder.Quality, JpegQuality)
+            _Image.Save(_File, Imaging.ImageCodecInfo.GetImageEncoders().First(Function(_Codec) _Codec.FormatID = Imaging.ImageFormat.Jpeg.Guid), _EncoderParameters)
+        Else
+            _Image.Save(_File, _IFormat(_FormatIndex))
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Save As after its file dialog. A JPEG asks its quality first, and Cancel there saves
+    ''' nothing. The written file is the one that Save and Image Details use from then on.
+    ''' </summary>
+    Friend Sub SaveImageAs(ByVal _File As String, ByVal _FormatIndex As Integer)
+        If _IFormat(_FormatIndex).Equals(Imaging.ImageFormat.Jpeg) AndAlso FrmJPEGOptions.ShowDialog() <> DialogResult.OK Then Exit Sub
+        SaveImage(_ImageFile._BMP, _File, _FormatIndex)
+        _ImageFile._Filename = _File
+    End Sub
 #End Region
 
-#Region "GUI functions - File, Edit, View, Help"
+#Region "GUI functions - File"
+    Private Sub Open_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click, OpenToolStripBtn.Click
+        If OpenImageDialog.ShowDialog() = DialogResult.OK Then OpenImage(OpenImageDialog.FileName)
+    End Sub
+
     Private Sub RecentFile_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         OpenImage(sender.Text)
     End Sub
+
+    Private Sub Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click, SaveBtn.Click
+        SaveImage(_ImageFile._BMP, _ImageFile._Filename, GetFormatIndex(_ImageFile._Filename))
+    End Sub
+
+    Private Sub SaveAs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAsToolStripMenuItem.Click
+        ' FilterIndex counts from 1 in _IFormat's order.
+        If SaveImageDialog.ShowDialog() = DialogResult.OK Then SaveImageAs(SaveImageDialog.FileName, SaveImageDialog.FilterIndex - 1)
+    End Sub
+
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        Close()
+    End Sub
+
+    Private Sub ImageDetailsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImageDetailsToolStripMenuItem.Click
+        FrmAnalysis.ShowDialog()
+    End Sub
+
 #End Region
 End Class
