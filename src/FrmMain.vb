@@ -162,7 +162,7 @@ Partial Public Class FrmMain
     End Sub
 #End Region
 
-#Region "GUI functions - File"
+#Region "GUI functions - File, Edit, View"
     Private Sub Open_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click, OpenToolStripBtn.Click
         If OpenImageDialog.ShowDialog() = DialogResult.OK Then OpenImage(OpenImageDialog.FileName)
     End Sub
@@ -182,6 +182,61 @@ Partial Public Class FrmMain
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         Close()
+    End Sub
+
+    Private Sub Undo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UndoBtn.Click, UndoToolStripMenuItem.Click
+        If _ImageFile.CanUndo Then _ImageFile.UndoLastMove()
+    End Sub
+
+    Private Sub Redo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RedoBtn.Click, RedoToolStripMenuItem.Click
+        If _ImageFile.CanRedo Then _ImageFile.RedoLastMove()
+    End Sub
+
+    ''' <summary>
+    ''' The zoom of an entry of ZoomDropDown's list, such as "7.5%"; "Fit Screen" reads as 0, which fits.
+    ''' </summary>
+    Private Function ZoomListValue(ByVal _Entry As Object) As Double
+        Return Val(Convert.ToString(_Entry).TrimEnd("%"c))
+    End Function
+
+    ''' <summary>
+    ''' Applies the zoom list's entry. A resize of the window applies it again, so a fitted picture
+    ''' stays fitted. Zoom ignores it while no picture is open.
+    ''' </summary>
+    Private Sub ZoomDropDown_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZoomDropDown.SelectedIndexChanged, MainLayoutPanel.Resize
+        _ImageFile.Zoom = ZoomListValue(ZoomDropDown.SelectedItem)
+    End Sub
+
+    ''' <summary>
+    ''' Selects the first entry of the zoom list above the current zoom; none past the last.
+    ''' </summary>
+    Private Sub ZoomIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZoomInBtn.Click, ZoomInToolStripMenuItem.Click
+        For _Index As Integer = 1 To ZoomDropDown.Items.Count - 1
+            If ZoomListValue(ZoomDropDown.Items(_Index)) > _ImageFile.Zoom Then
+                ZoomDropDown.SelectedIndex = _Index
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Private Sub ZoomOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZoomOutBtn.Click, ZoomOutToolStripMenuItem.Click
+        For _Index As Integer = ZoomDropDown.Items.Count - 1 To 1 Step -1
+            If ZoomListValue(ZoomDropDown.Items(_Index)) < _ImageFile.Zoom Then
+                ZoomDropDown.SelectedIndex = _Index
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Private Sub FitScreenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FitScreenToolStripMenuItem.Click
+        ZoomDropDown.SelectedIndex = 0
+        _ImageFile.Zoom = 0
+    End Sub
+
+    Private Sub ToolbarItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolbarToolStripMenuItem.Click, ImageControlsToolStripMenuItem.Click
+        sender.Checked = Not sender.Checked
+        MainToolBar.Visible = ToolbarToolStripMenuItem.Checked
+        ImageControlsToolBar.Visible = ImageControlsToolStripMenuItem.Checked
     End Sub
 
     Private Sub ImageDetailsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImageDetailsToolStripMenuItem.Click

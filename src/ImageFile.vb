@@ -195,6 +195,7 @@ Public Class ImageFile
         _BMP = UndoList.Last._TImage
         UndoList.RemoveAt(UndoList.Count - 1)
         ImagePreview.Image = _BMP
+        Me.Zoom = ZoomFactor * 100
 
         FrmMain.EnableDisable_UndoRedo()
         FrmMain.EnableDisable_ToolBarControls()
@@ -207,6 +208,7 @@ Public Class ImageFile
         _BMP = RedoList.Last._TImage
         RedoList.RemoveAt(RedoList.Count - 1)
         ImagePreview.Image = _BMP
+        Me.Zoom = ZoomFactor * 100
 
         FrmMain.EnableDisable_UndoRedo()
         FrmMain.EnableDisable_ToolBarControls()
