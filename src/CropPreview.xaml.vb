@@ -15,7 +15,7 @@ Partial Public Class CropPreview
                                   ByVal _CenterX As Integer, ByVal _CenterY As Integer)
         Me.Visibility = Windows.Visibility.Hidden
         Dim bmp As New BitmapImage()
-        MemStream.Close()
+        MemStream?.Close()
 
         MemStream = New System.IO.MemoryStream
         _NewBMP.Save(MemStream, Imaging.ImageFormat.Bmp)
@@ -109,6 +109,19 @@ Partial Public Class CropPreview
                 End If
             End If
         End If
+    End Sub
+
+    Private Sub MainGrid_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Input.MouseButtonEventArgs) Handles MainGrid.MouseDown
+        ' Starts a new selection at the pointer; MouseMove sizes it from here and MouseUp ends it.
+        Me.DarkenRectangles_Visibility(False)
+        Me.InitialPoint = e.GetPosition(ImageCanvas)
+        Me._Rect = New Rectangle(Me.InitialPoint.X, Me.InitialPoint.Y, 0, 0)
+        Canvas.SetLeft(Me.SelectionRectangle, Me.InitialPoint.X)
+        Canvas.SetTop(Me.SelectionRectangle, Me.InitialPoint.Y)
+        Me.SelectionRectangle.Width = 0
+        Me.SelectionRectangle.Height = 0
+        Me.SelectionRectangle.Visibility = Windows.Visibility.Visible
+        Me.IsSelectionInProgress = True
     End Sub
 
     Private Sub MainGrid_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Input.MouseButtonEventArgs) Handles MainGrid.MouseUp

@@ -244,4 +244,53 @@ Partial Public Class FrmMain
     End Sub
 
 #End Region
+
+#Region "GUI functions - Image controls"
+    ''' <summary>
+    ''' RotateFlip picks the operation from the button's name.
+    ''' </summary>
+    Private Sub RotateFlip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RotateCWBtn.Click, RotateCCWBtn.Click, Rotate180Btn.Click, FlipHorBtn.Click, FlipVerBtn.Click
+        _ImageFile.RotateFlip(sender.Name)
+    End Sub
+
+    Private Sub ResizeBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResizeBtn.Click
+        FrmResize.ShowDialog()
+    End Sub
+
+    Private Sub CropBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CropBtn.Click
+        ShowCropButtons(True)
+        _ImageFile.StartCrop()
+    End Sub
+
+    ''' <summary>
+    ''' Apply crops to the selection first; both end the crop view.
+    ''' </summary>
+    Private Sub EndCrop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApplyCropBtn.Click, CancelCropBtn.Click
+        If sender Is ApplyCropBtn Then _ImageFile.Crop()
+        _ImageFile.EndCrop()
+        ShowCropButtons(False)
+    End Sub
+
+    ''' <summary>
+    ''' Apply stays disabled until the crop view has a selection.
+    ''' </summary>
+    Private Sub ShowCropButtons(ByVal _IsCropping As Boolean)
+        CropBtn.Visible = Not _IsCropping
+        ApplyCropBtn.Enabled = False
+        ApplyCropBtn.Visible = _IsCropping
+        CancelCropBtn.Visible = _IsCropping
+    End Sub
+
+    Private Sub HSL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HSLToolStripMenuItem.Click, HSLToolStripMenuItem1.Click
+        FrmImageAdjustmentsHSL.ShowDialog()
+    End Sub
+
+    Private Sub Alpha_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AlphaToolStripMenuItem.Click, AlphaToolStripMenuItem1.Click
+        FrmAlpha.ShowDialog()
+    End Sub
+
+    Private Sub Blur_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BlurToolStripMenuItem.Click, BlurToolStripMenuItem1.Click
+        FrmBlur.ShowDialog()
+    End Sub
+#End Region
 End Class
