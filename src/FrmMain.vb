@@ -281,6 +281,10 @@ Partial Public Class FrmMain
         CancelCropBtn.Visible = _IsCropping
     End Sub
 
+    Private Sub BrightnessContrast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrightnessContrastToolStripMenuItem.Click, BrightnessContrastToolStripMenuItem1.Click
+        FrmImageAdjustments.ShowDialog()
+    End Sub
+
     Private Sub HSL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HSLToolStripMenuItem.Click, HSLToolStripMenuItem1.Click
         FrmImageAdjustmentsHSL.ShowDialog()
     End Sub

@@ -15,21 +15,27 @@ Friend Module Helpers
     End Function
 
     ''' <summary>
-    ''' Saves a picture of _Width x _Height in four coloured quarters (red, green above; blue,
-    ''' yellow below) as _Name in a new folder, in the format of its extension.
+    ''' Saves _Bitmap as _Name in a new folder, in the format of its extension.
     ''' </summary>
-    Function MakePicture(ByVal _Name As String, Optional ByVal _Width As Integer = 300, Optional ByVal _Height As Integer = 200) As String
+    Function SavePicture(ByVal _Name As String, ByVal _Bitmap As Bitmap) As String
         Dim _Folder = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
         IO.Directory.CreateDirectory(_Folder)
         Dim _File = IO.Path.Combine(_Folder, _Name)
+        _Bitmap.Save(_File, DALNOFEN.My.Forms.FrmMain._IFormat(DALNOFEN.My.Forms.FrmMain.GetFormatIndex(_File)))
+        Return _File
+    End Function
+
+    ''' <summary>
+    ''' A picture of _Width x _Height in four coloured quarters: red, green above; blue, yellow below.
+    ''' </summary>
+    Function MakePicture(ByVal _Name As String, Optional ByVal _Width As Integer = 300, Optional ByVal _Height As Integer = 200) As String
         Using _Bitmap As New Bitmap(_Width, _Height), _Graphics = Graphics.FromImage(_Bitmap)
             _Graphics.FillRectangle(Brushes.Red, 0, 0, _Width \ 2, _Height \ 2)
             _Graphics.FillRectangle(Brushes.Lime, _Width \ 2, 0, _Width - _Width \ 2, _Height \ 2)
             _Graphics.FillRectangle(Brushes.Blue, 0, _Height \ 2, _Width \ 2, _Height - _Height \ 2)
             _Graphics.FillRectangle(Brushes.Yellow, _Width \ 2, _Height \ 2, _Width - _Width \ 2, _Height - _Height \ 2)
-            _Bitmap.Save(_File, DALNOFEN.My.Forms.FrmMain._IFormat(DALNOFEN.My.Forms.FrmMain.GetFormatIndex(_File)))
+            Return SavePicture(_Name, _Bitmap)
         End Using
-        Return _File
     End Function
 
     ''' <summary>
