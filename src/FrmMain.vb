@@ -239,6 +239,10 @@ Partial Public Class FrmMain
         ImageControlsToolBar.Visible = ImageControlsToolStripMenuItem.Checked
     End Sub
 
+    Private Sub BatchToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BatchToolStripMenuItem.Click
+        FrmBatch.ShowDialog()
+    End Sub
+
     Private Sub ImageDetailsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImageDetailsToolStripMenuItem.Click
         FrmAnalysis.ShowDialog()
     End Sub
