@@ -223,7 +223,7 @@ Partial Public Class FrmMain
 #End Region
 
 
-    Private Sub WwwpelrilincomToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub WwwpelrilincomToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles WwwpelrilincomToolStripMenuItem.Click
         Process.Start("http://www.vendor-site.example")
     End Sub
 

@@ -162,7 +162,7 @@ Partial Public Class FrmMain
     End Sub
 #End Region
 
-#Region "GUI functions - File, Edit, View"
+#Region "GUI functions - File, Edit, View, Help"
     Private Sub Open_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click, OpenToolStripBtn.Click
         If OpenImageDialog.ShowDialog() = DialogResult.OK Then OpenImage(OpenImageDialog.FileName)
     End Sub
@@ -247,6 +247,9 @@ Partial Public Class FrmMain
         FrmAnalysis.ShowDialog()
     End Sub
 
+    Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
+        MsgBox(My.Application.Info.Title & " " & My.Application.Info.Version.ToString, MsgBoxStyle.Information, "About")
+    End Sub
 #End Region
 
 #Region "GUI functions - Image controls"
