@@ -184,6 +184,21 @@ Partial Public Class FrmMain
         Close()
     End Sub
 
+    ''' <summary>
+    ''' The shortcuts that the menu items show. KeyPreview lets the form see the keys first; an item
+    ''' that is disabled ignores its PerformClick.
+    ''' </summary>
+    Private Sub FrmMain_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.Control Then
+            Select Case e.KeyCode
+                Case Keys.O : OpenToolStripMenuItem.PerformClick()
+                Case Keys.S : SaveToolStripMenuItem.PerformClick()
+                Case Keys.Z : UndoToolStripMenuItem.PerformClick()
+                Case Keys.Y : RedoToolStripMenuItem.PerformClick()
+            End Select
+        End If
+    End Sub
+
     Private Sub Undo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UndoBtn.Click, UndoToolStripMenuItem.Click
         If _ImageFile.CanUndo Then _ImageFile.UndoLastMove()
     End Sub

@@ -17,6 +17,12 @@ Public Class EditViewTests
         Assert.Equal(New Size(200, 400), _Form._ImageFile.ImagePreview.Size)
         Assert.True(_Form.UndoBtn.Enabled)
         Assert.False(_Form.RedoBtn.Enabled)
+
+        Dim _KeyDown = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        _KeyDown.Invoke(_Form, {New KeyEventArgs(Keys.Control Or Keys.Z)})
+        Assert.Equal(New Size(400, 200), _Form._ImageFile._BMP.Size)
+        _KeyDown.Invoke(_Form, {New KeyEventArgs(Keys.Control Or Keys.Y)})
+        Assert.Equal(New Size(200, 400), _Form._ImageFile._BMP.Size)
     End Sub
 
     <Fact>
