@@ -77,7 +77,7 @@ Partial Public Class FrmMain
     ''' </summary>
     Friend ReadOnly _IFormat As Imaging.ImageFormat() = {Imaging.ImageFormat.Bmp, Imaging.ImageFormat.Gif, Imaging.ImageFormat.Jpeg, Imaging.ImageFormat.Png, Imaging.ImageFormat.Tiff}
     ''' <summary>
-    ''' Quality (1 to 100) of a saved JPEG. FrmJPEGOptions sets it; it starts at its "High" preset.
+    ''' Quality (0 to 100) of a saved JPEG. FrmJPEGOptions sets it; it starts at its "High" preset.
     ''' </summary>
     Friend JpegQuality As Long = 67
 
