@@ -23,6 +23,15 @@ Public Class EditViewTests
         Assert.Equal(New Size(400, 200), _Form._ImageFile._BMP.Size)
         _KeyDown.Invoke(_Form, {New KeyEventArgs(Keys.Control Or Keys.Y)})
         Assert.Equal(New Size(200, 400), _Form._ImageFile._BMP.Size)
+
+        ' Only the last eight steps can be undone.
+        For _Step As Integer = 1 To 9
+            _Form.FlipHorBtn.PerformClick()
+        Next
+        For _Step As Integer = 1 To 8
+            _Form.UndoToolStripMenuItem.PerformClick()
+        Next
+        Assert.False(_Form.UndoBtn.Enabled)
     End Sub
 
     <Fact>

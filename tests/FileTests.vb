@@ -39,7 +39,7 @@ Public Class FileTests
     <Fact>
     Public Sub SaveWritesThePictureBackInItsOwnFormat()
         Dim _Form = NewMainForm()
-        For Each _File In {MakePicture("a.png"), MakePicture("a.jpg")}
+        For Each _File In {MakePicture("a.png"), MakePicture("a.jpeg")}
             _Form.OpenImage(_File)
             _Form._ImageFile.RotateFlip("RotateCWBtn")
             _Form.SaveBtn.PerformClick()
