@@ -88,10 +88,7 @@ Partial Public Class FrmMain
         ElseIf sender.Equals(EmbossToolStripMenuItem) Or sender.Equals(EmbossToolStripMenuItem1) Then
             _ImageFile.SetImage(Filters.Emboss(_ImageFile._BMP))
         ElseIf sender.Equals(SharpenToolStripMenuItem) Or sender.Equals(SharpenToolStripMenuItem1) Then
-            ' For Sharpen, the click commits whatever the preview box shows instead of running the
-            ' filter again. The result therefore depends on the last image placed there by
-            ' MouseEnter or MouseLeave.
-            _ImageFile.SetImage(_ImageFile.ImagePreview.Image)
+            _ImageFile.SetImage(Filters.Sharpen(_ImageFile._BMP))
 
         ElseIf sender.Equals(TwoToneToolStripMenuItem) Or sender.Equals(TwoToneToolStripMenuItem1) Then
             _ImageFile.SetImage(Filters.TwoTone(_ImageFile._BMP))
@@ -105,9 +102,7 @@ Partial Public Class FrmMain
         ElseIf sender.Equals(LordKalvinToolStripMenuItem) Or sender.Equals(LordKalvinToolStripMenuItem1) Then
             _ImageFile.SetImage(Filters.LordKalvin(_ImageFile._BMP))
         ElseIf sender.Equals(SaltAndPepperToolStripMenuItem) Or sender.Equals(SaltAndPepperToolStripMenuItem1) Then
-            ' As with Sharpen, SaltAndPepper commits the current preview image rather than calling
-            ' Filters again.
-            _ImageFile.SetImage(_ImageFile.ImagePreview.Image)
+            _ImageFile.SetImage(Filters.SaltAndPepper(_ImageFile._BMP))
 
         ElseIf sender.Equals(BigCityToolStripMenuItem) Or sender.Equals(BigCityToolStripMenuItem1) Then
             _ImageFile.SetImage(Filters.BigCity(_ImageFile._BMP))
@@ -144,9 +139,9 @@ Partial Public Class FrmMain
         ' half-built preview.
         Enabled = False
 
-        ' New Bitmap makes a separate bitmap from ResizeIfLarge's result. That lets it be disposed
-        ' below without disposing _BMP.
-        Dim resizedBmp As New Bitmap(Filters.ResizeIfLarge(_ImageFile._BMP))
+        ' ResizeIfLarge always returns a separate bitmap, a reduced copy or a clone. That lets it
+        ' be disposed below without disposing _BMP.
+        Dim resizedBmp As Bitmap = Filters.ResizeIfLarge(_ImageFile._BMP)
 
         If sender.Equals(GrayscaleToolStripMenuItem) Or sender.Equals(GrayscaleToolStripMenuItem1) Then
             _ImageFile.ImagePreview.Image = Filters.Grayscale(resizedBmp)
@@ -175,8 +170,7 @@ Partial Public Class FrmMain
         ElseIf sender.Equals(LordKalvinToolStripMenuItem) Or sender.Equals(LordKalvinToolStripMenuItem1) Then
             _ImageFile.ImagePreview.Image = Filters.LordKalvin(resizedBmp)
         ElseIf sender.Equals(SaltAndPepperToolStripMenuItem) Or sender.Equals(SaltAndPepperToolStripMenuItem1) Then
-            ' SaltAndPepper also previews from the full-size _BMP. Its click branch then commits
-            ' this preview image.
+            ' SaltAndPepper also previews from the full-size _BMP.
             _ImageFile.ImagePreview.Image = Filters.SaltAndPepper(_ImageFile._BMP)
 
             'FOUR
@@ -213,8 +207,7 @@ Partial Public Class FrmMain
         SiestaToolStripMenuItem1.MouseLeave, AppleToolStripMenuItem1.MouseLeave, PenSketchToolStripMenuItem1.MouseLeave, MeridianToolStripMenuItem1.MouseLeave, FlavorToolStripMenuItem1.MouseLeave, BigCityToolStripMenuItem1.MouseLeave, SaltAndPepperToolStripMenuItem1.MouseLeave, LordKalvinToolStripMenuItem1.MouseLeave, NashvilleToolStripMenuItem1.MouseLeave, TwoToneToolStripMenuItem.MouseLeave, GothamReturnsToolStripMenuItem.MouseLeave, ToastyToolStripMenuItem.MouseLeave
 
         ' Leaving an item puts the committed _BMP back in the preview box, so an uncommitted hover
-        ' result stops showing. After this, a click on Sharpen or SaltAndPepper commits _BMP
-        ' itself.
+        ' result stops showing.
         _ImageFile.ImagePreview.Image = _ImageFile._BMP
 
 

@@ -78,6 +78,7 @@ Public Class ImageControlsTests
         Dim _Form = NewMainForm()
         _Form.OpenImage(MakePicture("quarters.png"))
         Dim _EnterMethod = GetType(ToolStripItem).GetMethod("OnMouseEnter", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Dim _LeaveMethod = GetType(ToolStripItem).GetMethod("OnMouseLeave", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
         Dim _Filters = _Form.FiltersBtn.DropDownItems.Cast(Of ToolStripItem).Where(Function(_Item) _Item.Available And _Item.Enabled).Skip(2).ToList()
         Assert.Equal(17, _Filters.Count)
         For Each _Item In _Filters
@@ -85,6 +86,9 @@ Public Class ImageControlsTests
             _EnterMethod.Invoke(_Item, {EventArgs.Empty})
             Assert.NotSame(_Original, _Form._ImageFile.ImagePreview.Image)
             Assert.Same(_Original, _Form._ImageFile._BMP)
+            ' A click after the pointer has left the item, as a choice with the keyboard, still
+            ' runs the filter.
+            _LeaveMethod.Invoke(_Item, {EventArgs.Empty})
             _Item.PerformClick()
             Assert.NotSame(_Original, _Form._ImageFile._BMP)
             _Form.UndoBtn.PerformClick()
