@@ -165,6 +165,7 @@ Partial Class FrmResize
         Me.NHeight.BackColor = System.Drawing.Color.MediumVioletRed
         Me.NHeight.ForeColor = System.Drawing.Color.White
         Me.NHeight.Location = New System.Drawing.Point(194, 60)
+        Me.NHeight.MaxLength = 6
         Me.NHeight.Name = "NHeight"
         Me.NHeight.Size = New System.Drawing.Size(68, 20)
         Me.NHeight.TabIndex = 7
@@ -223,6 +224,7 @@ Partial Class FrmResize
         Me.NWidth.BackColor = System.Drawing.Color.MediumVioletRed
         Me.NWidth.ForeColor = System.Drawing.Color.White
         Me.NWidth.Location = New System.Drawing.Point(70, 60)
+        Me.NWidth.MaxLength = 6
         Me.NWidth.Name = "NWidth"
         Me.NWidth.Size = New System.Drawing.Size(68, 20)
         Me.NWidth.TabIndex = 6

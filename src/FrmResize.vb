@@ -142,8 +142,8 @@ Public Class FrmResize
                     End If
             End Select
 
-            ' Keeps NWidth_TextChanged from converting the rounded display text back into NewSize.
-            ' In Percent or Inches that round trip would shift the pixel width.
+            ' Keeps NWidth_TextChanged and NHeight_TextChanged from converting the rounded display
+            ' text back into NewSize. In Percent or Inches that round trip would shift the size.
             _SuppressNUpdate = True
             NWidth.Text = ConvertPixelTo(ScaleUnit.SelectedItem, NewSize.Width).ToString
             NHeight.Text = ConvertPixelTo(ScaleUnit.SelectedItem, NewSize.Height, False).ToString
@@ -216,7 +216,7 @@ Public Class FrmResize
     Private Sub EnableDisableBtnOK()
         ' OK is enabled only when both values are numeric and positive and at least one differs
         ' from the original. The comparison uses the displayed text in the current unit.
-        BtnOK.Enabled = (IsNumeric(NWidth.Text) And IsNumeric(NHeight.Text)) AndAlso (CInt(NWidth.Text) > 0) AndAlso (CInt(NHeight.Text) > 0) AndAlso ((Not NWidth.Text = OWidth.Text) Or (Not NHeight.Text = OHeight.Text))
+        BtnOK.Enabled = (IsNumeric(NWidth.Text) And IsNumeric(NHeight.Text)) AndAlso (CDbl(NWidth.Text) > 0) AndAlso (CDbl(NHeight.Text) > 0) AndAlso ((Not NWidth.Text = OWidth.Text) Or (Not NHeight.Text = OHeight.Text))
     End Sub
 
     ''' <summary>
@@ -248,14 +248,16 @@ Public Class FrmResize
             If LAR.Checked Then
                 'Only change the Height
                 NewSize.Height = (NewSize.Width * OriginalSize.Height) / OriginalSize.Width
+                _SuppressNUpdate = True
                 NHeight.Text = ConvertPixelTo(ScaleUnit.SelectedItem, NewSize.Height, False).ToString
+                _SuppressNUpdate = False
             End If
         End If
         EnableDisableBtnOK()
     End Sub
     Private Sub NHeight_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NHeight.TextChanged
         'Change only the corresponding value that is related to the height
-        If IsNumeric(NHeight.Text) Then
+        If Not _SuppressNUpdate And IsNumeric(NHeight.Text) Then
             NewSize.Height = ConvertToPixel(ScaleUnit.SelectedItem, CDbl(NHeight.Text), False)
         End If
         EnableDisableBtnOK()

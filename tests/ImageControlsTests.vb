@@ -32,6 +32,13 @@ Public Class ImageControlsTests
                        _Dialog.PresetSizes.SelectedIndex = 1
                        _Dialog.NWidth.Text = "abc"
                        Assert.False(_Dialog.BtnOK.Enabled)
+                       ' A long number typed into the box, one WM_CHAR a key as the keyboard sends it.
+                       Dim _WndProc = GetType(TextBox).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                       _Dialog.NWidth.Text = ""
+                       For Each _Key In "99999999999"
+                           _WndProc.Invoke(_Dialog.NWidth, {Message.Create(_Dialog.NWidth.Handle, &H102, New IntPtr(AscW(_Key)), IntPtr.Zero)})
+                       Next
+                       Assert.Equal("999999", _Dialog.NWidth.Text)
                        _Dialog.ScaleUnit.SelectedItem = "Percent"
                        _Dialog.NWidth.Text = "50"
                        _Dialog.BtnOK.PerformClick()
