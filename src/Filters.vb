@@ -32,6 +32,7 @@ Friend Class Filters
         ImA.SetColorMatrix(SepiaMatrix, Imaging.ColorMatrixFlag.Default, Imaging.ColorAdjustType.Bitmap)
         GrG.DrawImage(BMP, New Rectangle(0, 0, BMP.Width, BMP.Height), 0, 0, BMP.Width, BMP.Height, GraphicsUnit.Pixel, ImA)
         GrG.Dispose()
+        ImA.Dispose()
         Return ResBMP
     End Function
 
@@ -712,7 +713,7 @@ Friend Class Filters
                     For X As Integer = 0 To Quad._Width - 1
                         ' A Thickness of 0 or less matches no pixel and returns an unchanged copy.
                         ' Border pixels take BorderColor's alpha as well.
-                        If X < Thickness Or (X + Thickness) > Quad._Width Or Y < Thickness Or (Y + Thickness) > Quad._Height Then
+                        If X < Thickness Or (X + Thickness) >= Quad._Width Or Y < Thickness Or (Y + Thickness) >= Quad._Height Then
                             OutQ._B(X, Y) = BorderColor.B
                             OutQ._G(X, Y) = BorderColor.G
                             OutQ._R(X, Y) = BorderColor.R

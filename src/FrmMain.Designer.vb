@@ -904,7 +904,7 @@ Partial Class FrmMain
         'OpenImageDialog
         '
         Me.OpenImageDialog.Filter = "Images|*.bmp;*.jpg;*.jpeg;*.gif;*.png;*.tif|Bitmap (*.bmp)|*.bmp|GIF (*.gif)|*.gif|" & _
-            "JPEG (*.jpg, *.jpeg)|*.jpg|PNG (*.png)|*.png|TIFF (*.tif)|*.tif"
+            "JPEG (*.jpg, *.jpeg)|*.jpg;*.jpeg|PNG (*.png)|*.png|TIFF (*.tif)|*.tif"
         Me.OpenImageDialog.ReadOnlyChecked = True
         Me.OpenImageDialog.RestoreDirectory = True
         Me.OpenImageDialog.Title = "Open..."

@@ -247,7 +247,7 @@ Public Class ImageFile
         SetImage(TEMP_BMP)
     End Sub
     Protected Friend Sub ResizeImg(ByVal _Size As Size)
-        SetImage(New Bitmap(_BMP.Clone(), _Size))
+        SetImage(New Bitmap(_BMP, _Size))
     End Sub
     Private Sub ImagePreview_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ImagePreview.MouseMove
         ' Only pans while the hand cursor is set, which means the image is larger than the panel
@@ -302,6 +302,7 @@ Public Class ImageFile
         TEMP_GRAPHIC.DrawImage(_BMP, New Rectangle(0, 0, _BMP.Width, _BMP.Height), 0, 0, _BMP.Width, _BMP.Height, GraphicsUnit.Pixel, ATTRIBUTE)
         SetImage(TEMP_BMP)
         TEMP_GRAPHIC.Dispose()
+        ATTRIBUTE.Dispose()
     End Sub
 #Region "Colors"
     Protected Friend Sub GrayScaleImg()
