@@ -92,7 +92,9 @@ Public Class FrmAlpha
                 FrmMain._ImageFile.ImagePreview.Image = EditedBMP
                 FrmMain._ImageFile.Refresh()
                 g.Dispose()
+                ImgAtt.Dispose()
             Catch ex As Exception
+                Throw
             End Try
         End If
     End Sub

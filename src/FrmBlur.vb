@@ -75,6 +75,7 @@ Public Class FrmBlur
                 Dim ImageWithEffect As New BitmapImage
                 Using MS As New System.IO.MemoryStream
                     UneditedBMP.Save(MS, Imaging.ImageFormat.Png)
+                    MS.Position = 0
 
                     ImageWithEffect.BeginInit()
                     ImageWithEffect.StreamSource = MS
@@ -129,6 +130,8 @@ Public Class FrmBlur
                 FrmMain._ImageFile.ImagePreview.Image = EditedBMP
                 FrmMain._ImageFile.Refresh()
             Catch ex As Exception
+                Cursor = Cursors.Arrow
+                Throw
             End Try
         End If
         Cursor = Cursors.Arrow

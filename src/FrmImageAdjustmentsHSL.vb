@@ -276,6 +276,8 @@ Public Class FrmImageAdjustmentsHSL
             FrmMain._ImageFile.Refresh()
             Me.Cursor = Cursors.Arrow
         Catch ex As Exception
+            Me.Cursor = Cursors.Arrow
+            Throw
         End Try
     End Sub
 
