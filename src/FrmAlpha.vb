@@ -104,6 +104,9 @@ Public Class FrmAlpha
         ' While the box has focus, Enter applies the typed value instead of pressing OK.
         Me.AcceptButton = ApplyAlpha
     End Sub
+    Private Sub AlphaTrackBar_GotFocus(sender As System.Object, e As System.EventArgs) Handles AlphaTrackBar.GotFocus
+        Me.AcceptButton = BtnOK
+    End Sub
     Private Sub AlphaTB_TextChanged(sender As System.Object, e As System.EventArgs) Handles AlphaTB.TextChanged
         ' AndAlso keeps CInt from running on non-numeric text.
         ApplyAlpha.Enabled = (IsNumeric(AlphaTB.Text) AndAlso AlphaTrackBar.Value <> CInt(AlphaTB.Text) AndAlso

@@ -140,6 +140,9 @@ Public Class FrmBlur
     Private Sub BlurRadiusTB_GotFocus(sender As Object, e As EventArgs) Handles BlurRadiusTB.GotFocus
         AcceptButton = ApplyBlur
     End Sub
+    Private Sub BlurTrackBar_GotFocus(sender As Object, e As EventArgs) Handles BlurTrackBar.GotFocus
+        AcceptButton = BtnOK
+    End Sub
     Private Sub BlurRadiusTB_TextChanged(sender As Object, e As EventArgs) Handles BlurRadiusTB.TextChanged
         ApplyBlur.Enabled = IsNumeric(BlurRadiusTB.Text) AndAlso Not BlurTrackBar.Value = CInt(BlurRadiusTB.Text) AndAlso CInt(BlurRadiusTB.Text) >= BlurTrackBar.Minimum AndAlso CInt(BlurRadiusTB.Text) <= BlurTrackBar.Maximum
     End Sub

@@ -296,6 +296,10 @@ Public Class FrmImageAdjustmentsHSL
         AcceptButton = ApplyLum
     End Sub
 
+    Private Sub TrackBar_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HueTrackBar.GotFocus, SaturationTrackBar.GotFocus, LuminanceTrackBar.GotFocus
+        AcceptButton = BtnOK
+    End Sub
+
 #End Region
 
 #Region "TextChanged"
