@@ -156,7 +156,6 @@ Partial Public Class FrmMain
             ' the picture's full size.
             _ImageFile.ImagePreview.Image = Filters.Sharpen(_ImageFile._BMP)
 
-            'TWO
         ElseIf sender.Equals(TwoToneToolStripMenuItem) Or sender.Equals(TwoToneToolStripMenuItem1) Then
             _ImageFile.ImagePreview.Image = Filters.TwoTone(resizedBmp)
         ElseIf sender.Equals(GothamReturnsToolStripMenuItem) Or sender.Equals(GothamReturnsToolStripMenuItem1) Then
@@ -164,7 +163,6 @@ Partial Public Class FrmMain
         ElseIf sender.Equals(ToastyToolStripMenuItem) Or sender.Equals(ToastyToolStripMenuItem1) Then
             _ImageFile.ImagePreview.Image = Filters.Toasty(resizedBmp)
 
-            ' three 
         ElseIf sender.Equals(NashvilleToolStripMenuItem) Or sender.Equals(NashvilleToolStripMenuItem1) Then
             _ImageFile.ImagePreview.Image = Filters.Nashville(resizedBmp)
         ElseIf sender.Equals(LordKalvinToolStripMenuItem) Or sender.Equals(LordKalvinToolStripMenuItem1) Then
@@ -173,15 +171,12 @@ Partial Public Class FrmMain
             ' SaltAndPepper also previews from the full-size _BMP.
             _ImageFile.ImagePreview.Image = Filters.SaltAndPepper(_ImageFile._BMP)
 
-            'FOUR
         ElseIf sender.Equals(BigCityToolStripMenuItem) Or sender.Equals(BigCityToolStripMenuItem1) Then
             _ImageFile.ImagePreview.Image = Filters.BigCity(resizedBmp)
         ElseIf sender.Equals(FlavorToolStripMenuItem) Or sender.Equals(FlavorToolStripMenuItem1) Then
             _ImageFile.ImagePreview.Image = Filters.Flavor(resizedBmp)
         ElseIf sender.Equals(MeridianToolStripMenuItem) Or sender.Equals(MeridianToolStripMenuItem1) Then
             _ImageFile.ImagePreview.Image = Filters.Meridian(resizedBmp)
-
-            ' five
 
         ElseIf sender.Equals(SiestaToolStripMenuItem) Or sender.Equals(SiestaToolStripMenuItem1) Then
             _ImageFile.ImagePreview.Image = Filters.Siesta(resizedBmp)
