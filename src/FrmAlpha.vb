@@ -54,7 +54,7 @@ Public Class FrmAlpha
         AlphaTB.Text = AlphaTrackBar.Value.ToString
         RefreshImage()
     End Sub
-    Private Sub FrmImageAdjustments_VisibleChanged(sender As Object, e As System.EventArgs) Handles MyBase.VisibleChanged
+    Private Sub FrmAlpha_VisibleChanged(sender As Object, e As System.EventArgs) Handles MyBase.VisibleChanged
         ' Hiding the form while _Reverse is still True, as with Cancel or Escape, puts the
         ' unedited image back.
         If Not Me.Visible And _Reverse And IsUneditedSet Then

@@ -56,7 +56,7 @@ Public Class FrmBlur
         RefreshImage()
     End Sub
 
-    Private Sub FrmImageAdjustments_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+    Private Sub FrmBlur_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         ' Hiding without OK, such as Cancel or Escape, puts the original picture back. OK clears
         ' _Reverse.
         If Not Me.Visible And _Reverse And IsUneditedSet Then

@@ -19,7 +19,7 @@ Public Class FrmImageAdjustmentsHSL
     ''' </summary>
     Const _Con60 As Double = 1 / 60, _Con255 As Double = 1 / 255
 
-    Private Sub FrmImageAdjustments_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmImageAdjustmentsHSL_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         IsUneditedSet = False
         OriginalBMP = New Bitmap(FrmMain._ImageFile._Bitmap)
         ' 160000 is MaxSize squared. Larger images get a preview whose longer side is 400, so
@@ -97,7 +97,7 @@ Public Class FrmImageAdjustmentsHSL
         RefreshImage()
     End Sub
 
-    Private Sub FrmImageAdjustments_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+    Private Sub FrmImageAdjustmentsHSL_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         ' The dialog closes through here on Cancel, Escape or close. The original goes back unless
         ' OK cleared _Reverse.
         If Not Me.Visible And _Reverse And IsUneditedSet Then
