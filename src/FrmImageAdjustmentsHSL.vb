@@ -112,20 +112,20 @@ Public Class FrmImageAdjustmentsHSL
         BtnOK.Enabled = IsUneditedSet And ((HueTrackBar.Value <> 0) Or (SaturationTrackBar.Value <> 0) Or (LuminanceTrackBar.Value <> 0))
         If Not IsUneditedSet Then Exit Sub
         Dim RGBbytes() As Byte
-        Dim R As Double, G, B, C, Max, Min, H, L, S, Hdeg, Saturation, Delta As Double
+        Dim R As Double, G, B, C, Max, Min, H, L, S, Hdeg, MaxPlusMin, Delta As Double
         Dim BmpData As BitmapData, BmpScan0 As IntPtr
-        Dim Adjustment, SatAdjustment, LumAdjustment As Single
+        Dim HueAdjustment, SatAdjustment, LumAdjustment As Single
         Try
             Me.Cursor = Cursors.WaitCursor
-            Adjustment = HueTrackBar.Value
+            HueAdjustment = HueTrackBar.Value
             SatAdjustment = CSng(SaturationTrackBar.Value / 100)
             LumAdjustment = CSng(LuminanceTrackBar.Value / 100)
 
-            If Adjustment < 0 Then
+            If HueAdjustment < 0 Then
                 ' Hue is wrapped into 0-359. For example -90 becomes (-90 + 1*360) Mod 360 = 270.
-                Adjustment = (Adjustment + ((Microsoft.VisualBasic.Int(Math.Abs(Adjustment) / 360)) + 1) * 360) Mod 360
+                HueAdjustment = (HueAdjustment + ((Microsoft.VisualBasic.Int(Math.Abs(HueAdjustment) / 360)) + 1) * 360) Mod 360
             Else
-                Adjustment = Adjustment Mod 360
+                HueAdjustment = HueAdjustment Mod 360
             End If
             ' Slider percentages become 0-255 units, so 50 gives 0.5, which gives 127.5.
             SatAdjustment *= 255
@@ -146,9 +146,9 @@ Public Class FrmImageAdjustmentsHSL
                 ' expects a 32-bit pixel format. The fourth byte is never changed.
                 For Counter As Integer = LBound(RGBbytes) To UBound(RGBbytes) Step 4
                     'Derived from colour id algorithm
-                    R = CDbl(RGBbytes(Counter + 2))
-                    G = CDbl(RGBbytes(Counter + 1))
-                    B = CDbl(RGBbytes(Counter))
+                    R = RGBbytes(Counter + 2)
+                    G = RGBbytes(Counter + 1)
+                    B = RGBbytes(Counter)
                     Min = R
                     If G < Min Then Min = G
                     If B < Min Then Min = B
@@ -170,10 +170,10 @@ Public Class FrmImageAdjustmentsHSL
                     End If
                     'Extra options incorporating brightness
                     Delta = Max - Min
-                    Saturation = Max + Min
+                    MaxPlusMin = Max + Min
                     ' L and S are kept on a 0-255 scale. For R=200, G=100, B=50: Max=200, Min=50,
                     ' Delta=150, L=125, S=255*150/250=153, H=0+60*50/150=20.
-                    L = 0.5 * Saturation
+                    L = 0.5 * MaxPlusMin
 
                     ' A grey pixel has no hue, so H and S are 0 and only the luminance shift can
                     ' change it.
@@ -183,17 +183,17 @@ Public Class FrmImageAdjustmentsHSL
                     Else
                         'Now define the lightness attribute...
                         If L < 127.5 Then 'half of 255... midpoint between hi and bi intensity so 50%
-                            S = (255 * Delta) / (Saturation)
+                            S = (255 * Delta) / (MaxPlusMin)
                         Else
-                            S = (255 * Delta) / (510 - Saturation)
+                            S = (255 * Delta) / (510 - MaxPlusMin)
                         End If
                         H = Hdeg + (60 * C / Delta)
                         If H < 0 Then H += 360
                         If H >= 360 Then H -= 360
                     End If
-                    ' Both H and Adjustment are below 360, so one subtraction is enough to wrap
+                    ' Both H and HueAdjustment are below 360, so one subtraction is enough to wrap
                     ' the sum.
-                    H += Adjustment 'Adjust the hue here
+                    H += HueAdjustment 'Adjust the hue here
                     If H >= 360 Then H -= 360
 
                     S += SatAdjustment 'Adjust the saturation here
@@ -218,22 +218,21 @@ Public Class FrmImageAdjustmentsHSL
                         End If
                         Min = 2 * L - Max
 
-                        ' This variable ends up in the red byte at offset 2, so it takes H + 120.
-                        ' The variable R goes to the blue byte at offset 0. For H=20, S=153,
-                        ' L=125: Max=200 and Min=50, so red = 200, green = 100, blue = 50, the
-                        ' same pixel as went in.
-                        B = H + 120
-                        If B >= 360 Then B -= 360
+                        ' Red takes H + 120, green H and blue H - 120. For H=20, S=153, L=125:
+                        ' Max=200 and Min=50, so red = 200, green = 100, blue = 50, the same
+                        ' pixel as went in.
+                        R = H + 120
+                        If R >= 360 Then R -= 360
                         ' Each channel rises over 0-60, holds Max over 60-180, falls over 180-240
                         ' and holds Min after that.
-                        If B < 60 Then
-                            B = Min + ((Max - Min) * B * _Con60)
-                        ElseIf B < 180 Then
-                            B = Max
-                        ElseIf B < 240 Then
-                            B = Min + ((Max - Min) * (4 - (B * _Con60)))
+                        If R < 60 Then
+                            R = Min + ((Max - Min) * R * _Con60)
+                        ElseIf R < 180 Then
+                            R = Max
+                        ElseIf R < 240 Then
+                            R = Min + ((Max - Min) * (4 - (R * _Con60)))
                         Else
-                            B = Min
+                            R = Min
                         End If
 
                         G = H
@@ -247,23 +246,23 @@ Public Class FrmImageAdjustmentsHSL
                             G = Min
                         End If
 
-                        R = H - 120
-                        If R < 0 Then R += 360
+                        B = H - 120
+                        If B < 0 Then B += 360
 
-                        If R < 60 Then
-                            R = Min + ((Max - Min) * R * _Con60)
-                        ElseIf R < 180 Then
-                            R = Max
-                        ElseIf R < 240 Then
-                            R = Min + ((Max - Min) * (4 - (R * _Con60)))
+                        If B < 60 Then
+                            B = Min + ((Max - Min) * B * _Con60)
+                        ElseIf B < 180 Then
+                            B = Max
+                        ElseIf B < 240 Then
+                            B = Min + ((Max - Min) * (4 - (B * _Con60)))
                         Else
-                            R = Min
+                            B = Min
                         End If
 
                     End If
-                    RGBbytes(Counter + 2) = CByte(B)
+                    RGBbytes(Counter + 2) = CByte(R)
                     RGBbytes(Counter + 1) = CByte(G)
-                    RGBbytes(Counter) = CByte(R)
+                    RGBbytes(Counter) = CByte(B)
 
 
                 Next
