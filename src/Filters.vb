@@ -49,18 +49,18 @@ Friend Class Filters
         Dim srcBmp As Bitmap = New Bitmap(BMP)
         '2. Заносим видимые пиксели в одномерный массив
         Dim srcBV As System.Drawing.Imaging.BitmapData = srcBmp.LockBits((New Rectangle(0, 0, srcBmp.Width, srcBmp.Height)), System.Drawing.Imaging.ImageLockMode.ReadWrite, srcBmp.PixelFormat)
-        Dim sourcePath As System.IntPtr = srcBV.Scan0
-        Dim Stride0Bytes(((srcBV.Stride * srcBV.Height) - 1)) As Byte
-        System.Runtime.InteropServices.Marshal.Copy(sourcePath, Stride0Bytes, 0, (srcBV.Stride * srcBV.Height))
+        Dim sourceScan0 As System.IntPtr = srcBV.Scan0
+        Dim PixelBytes(((srcBV.Stride * srcBV.Height) - 1)) As Byte
+        System.Runtime.InteropServices.Marshal.Copy(sourceScan0, PixelBytes, 0, (srcBV.Stride * srcBV.Height))
         '3. Проходимся по массиву
         For K1 As Integer = 0 To (srcBV.Stride * srcBV.Height) - 2 Step 4 '100% работает, достаточно быстро
             ' The last column and last row have no lower-right neighbour, so they are set to flat
             ' gray 128 instead. Only bytes +0..+2 (B, G, R) are written; the alpha byte at +3
             ' keeps its value.
             If ((K1 + 4) Mod (srcBmp.Width * 4)) = 0 Or (Int(K1 / (srcBmp.Width * 4)) = srcBmp.Height - 1) Then
-                Stride0Bytes(K1) = 128
-                Stride0Bytes(K1 + 1) = 128
-                Stride0Bytes(K1 + 2) = 128
+                PixelBytes(K1) = 128
+                PixelBytes(K1 + 1) = 128
+                PixelBytes(K1 + 2) = 128
             Else
                 Dim K0 As Integer
                 ' Index of the pixel diagonally below and to the right. The arithmetic assumes 4
@@ -70,13 +70,13 @@ Friend Class Filters
                 ' so it is read before it is overwritten; that is why the relief can be computed
                 ' in place without a second buffer. Example: |200 - 50| + 128 = 278, clamped to
                 ' 255; equal neighbours give 128.
-                Stride0Bytes(K1) = Math.Min((Math.Abs(CInt(Stride0Bytes(K1)) - Stride0Bytes(K0)) + 128), 255)
-                Stride0Bytes(K1 + 1) = Math.Min((Math.Abs(CInt(Stride0Bytes(K1 + 1)) - Stride0Bytes(K0 + 1)) + 128), 255)
-                Stride0Bytes(K1 + 2) = Math.Min((Math.Abs(CInt(Stride0Bytes(K1 + 2)) - Stride0Bytes(K0 + 2)) + 128), 255)
+                PixelBytes(K1) = Math.Min((Math.Abs(CInt(PixelBytes(K1)) - PixelBytes(K0)) + 128), 255)
+                PixelBytes(K1 + 1) = Math.Min((Math.Abs(CInt(PixelBytes(K1 + 1)) - PixelBytes(K0 + 1)) + 128), 255)
+                PixelBytes(K1 + 2) = Math.Min((Math.Abs(CInt(PixelBytes(K1 + 2)) - PixelBytes(K0 + 2)) + 128), 255)
             End If
         Next
         '4. Восстанавливаем изображение
-        System.Runtime.InteropServices.Marshal.Copy(Stride0Bytes, 0, sourcePath, srcBV.Stride * srcBV.Height)
+        System.Runtime.InteropServices.Marshal.Copy(PixelBytes, 0, sourceScan0, srcBV.Stride * srcBV.Height)
         srcBmp.UnlockBits(srcBV)
         Return srcBmp
     End Function
@@ -94,33 +94,33 @@ Friend Class Filters
         Dim CDivisor As Single = CKernel - 8
         Dim srcBmp As New Bitmap(BMP) '1. Преобразуем 
         Dim srcBV As Imaging.BitmapData = srcBmp.LockBits(New Rectangle(0, 0, srcBmp.Width, srcBmp.Height), Imaging.ImageLockMode.ReadWrite, srcBmp.PixelFormat)
-        Dim sourcePath As IntPtr = srcBV.Scan0
-        Dim Stride0Bytes((srcBV.Stride * srcBV.Height) - 1) As Byte
-        ' Untouched copy of the source bytes; every kernel read comes from Stride1Bytes, so
+        Dim sourceScan0 As IntPtr = srcBV.Scan0
+        Dim PixelBytes((srcBV.Stride * srcBV.Height) - 1) As Byte
+        ' Untouched copy of the source bytes; every kernel read comes from SourceBytes, so
         ' already sharpened pixels never feed into their neighbours.
-        Dim Stride1Bytes((srcBV.Stride * srcBV.Height) - 1) As Byte
-        System.Runtime.InteropServices.Marshal.Copy(sourcePath, Stride0Bytes, 0, Stride0Bytes.Length)
+        Dim SourceBytes((srcBV.Stride * srcBV.Height) - 1) As Byte
+        System.Runtime.InteropServices.Marshal.Copy(sourceScan0, PixelBytes, 0, PixelBytes.Length)
         ' Pixels per row, assuming 32 bits per pixel; the indexes below are pixel numbers
         ' multiplied by 4 to reach bytes.
         Dim ssWidth As Integer = CInt(srcBV.Stride / 4)
         Dim ssHeight As Integer = srcBV.Height
         Dim sC As Integer
-        For K0 = 0 To Stride0Bytes.Length - 1
-            Stride1Bytes(K0) = Stride0Bytes(K0)
+        For K0 = 0 To PixelBytes.Length - 1
+            SourceBytes(K0) = PixelBytes(K0)
         Next
         sC = 0
         ' K2 is the first pixel of rows 1 to Height - 2 and K3 walks columns 1 to Width - 2, so
         ' the one-pixel frame keeps its original colours.
-        For K2 = ssWidth * 1 To (ssHeight - 2) * ssWidth Step ssWidth
+        For K2 = ssWidth To (ssHeight - 2) * ssWidth Step ssWidth
             For K3 = K2 + 1 To K2 + (ssWidth - 2)
 
                 ' Blue channel, byte offset 0. Example edge: a centre of 150 with four neighbours
                 ' at 100 gives (1500 - 800) / 2 = 350, clamped to 255.
-                sC = CInt((CKernelArray(0)(0) * Stride1Bytes(((K3 - ssWidth) - 1) * 4)) + (CKernelArray(0)(1) * Stride1Bytes(((K3 - ssWidth - 0) * 4))) +
-                              (CKernelArray(0)(2) * Stride1Bytes(((K3 - ssWidth + 1) * 4))) + (CKernelArray(1)(0) * Stride1Bytes(((K3 - 1) * 4))) +
-                              (CKernelArray(1)(1) * Stride1Bytes(((K3 + 0) * 4))) + (CKernelArray(1)(2) * Stride1Bytes(((K3 + 1) * 4))) +
-                              (CKernelArray(2)(0) * Stride1Bytes(((K3 + ssWidth - 1) * 4))) + (CKernelArray(2)(1) * Stride1Bytes(((K3 + ssWidth) * 4))) +
-                              (CKernelArray(2)(2) * Stride1Bytes(((K3 + ssWidth + 1) * 4))))
+                sC = CInt((CKernelArray(0)(0) * SourceBytes(((K3 - ssWidth) - 1) * 4)) + (CKernelArray(0)(1) * SourceBytes(((K3 - ssWidth - 0) * 4))) +
+                              (CKernelArray(0)(2) * SourceBytes(((K3 - ssWidth + 1) * 4))) + (CKernelArray(1)(0) * SourceBytes(((K3 - 1) * 4))) +
+                              (CKernelArray(1)(1) * SourceBytes(((K3 + 0) * 4))) + (CKernelArray(1)(2) * SourceBytes(((K3 + 1) * 4))) +
+                              (CKernelArray(2)(0) * SourceBytes(((K3 + ssWidth - 1) * 4))) + (CKernelArray(2)(1) * SourceBytes(((K3 + ssWidth) * 4))) +
+                              (CKernelArray(2)(2) * SourceBytes(((K3 + ssWidth + 1) * 4))))
                 sC = CInt(sC / CDivisor)
                 If sC < 0 Then
                     sC = 0
@@ -128,14 +128,14 @@ Friend Class Filters
                 If sC > 255 Then
                     sC = 255
                 End If
-                Stride0Bytes(K3 * 4) = sC
+                PixelBytes(K3 * 4) = sC
 
                 ' Green channel, byte offset 1.
-                sC = CInt((CKernelArray(0)(0) * Stride1Bytes(((K3 - ssWidth - 1) * 4) + 1)) + (CKernelArray(0)(1) * Stride1Bytes(((K3 - ssWidth) * 4) + 1)) +
-                               (CKernelArray(0)(2) * Stride1Bytes(((K3 - ssWidth + 1) * 4) + 1)) + (CKernelArray(1)(0) * Stride1Bytes(((K3 - 1) * 4) + 1)) +
-                               (CKernelArray(1)(1) * Stride1Bytes(((K3 + 0) * 4) + 1)) + (CKernelArray(1)(2) * Stride1Bytes(((K3 + 1) * 4) + 1)) +
-                               (CKernelArray(2)(0) * Stride1Bytes(((K3 + ssWidth - 1) * 4) + 1)) + (CKernelArray(2)(1) * Stride1Bytes(((K3 + ssWidth) * 4) + 1)) +
-                               (CKernelArray(2)(2) * Stride1Bytes(((K3 + ssWidth + 1) * 4) + 1)))
+                sC = CInt((CKernelArray(0)(0) * SourceBytes(((K3 - ssWidth - 1) * 4) + 1)) + (CKernelArray(0)(1) * SourceBytes(((K3 - ssWidth) * 4) + 1)) +
+                               (CKernelArray(0)(2) * SourceBytes(((K3 - ssWidth + 1) * 4) + 1)) + (CKernelArray(1)(0) * SourceBytes(((K3 - 1) * 4) + 1)) +
+                               (CKernelArray(1)(1) * SourceBytes(((K3 + 0) * 4) + 1)) + (CKernelArray(1)(2) * SourceBytes(((K3 + 1) * 4) + 1)) +
+                               (CKernelArray(2)(0) * SourceBytes(((K3 + ssWidth - 1) * 4) + 1)) + (CKernelArray(2)(1) * SourceBytes(((K3 + ssWidth) * 4) + 1)) +
+                               (CKernelArray(2)(2) * SourceBytes(((K3 + ssWidth + 1) * 4) + 1)))
                 sC = CInt(sC / CDivisor)
                 If sC < 0 Then
                     sC = 0
@@ -143,14 +143,14 @@ Friend Class Filters
                 If sC > 255 Then
                     sC = 255
                 End If
-                Stride0Bytes((K3 * 4) + 1) = sC
+                PixelBytes((K3 * 4) + 1) = sC
 
                 ' Red channel, byte offset 2; the alpha byte at offset 3 is never changed.
-                sC = CInt((CKernelArray(0)(0) * Stride1Bytes(((K3 - ssWidth - 1) * 4) + 2)) + (CKernelArray(0)(1) * Stride1Bytes(((K3 - ssWidth) * 4) + 2)) +
-                               (CKernelArray(0)(2) * Stride1Bytes(((K3 - ssWidth + 1) * 4) + 2)) + (CKernelArray(1)(0) * Stride1Bytes(((K3 - 1) * 4) + 2)) +
-                               (CKernelArray(1)(1) * Stride1Bytes(((K3 + 0) * 4) + 2)) + (CKernelArray(1)(2) * Stride1Bytes(((K3 + 1) * 4) + 2)) +
-                               (CKernelArray(2)(0) * Stride1Bytes(((K3 + ssWidth - 1) * 4) + 2)) + (CKernelArray(2)(1) * Stride1Bytes(((K3 + ssWidth) * 4) + 2)) +
-                               (CKernelArray(2)(2) * Stride1Bytes(((K3 + ssWidth + 1) * 4) + 2)))
+                sC = CInt((CKernelArray(0)(0) * SourceBytes(((K3 - ssWidth - 1) * 4) + 2)) + (CKernelArray(0)(1) * SourceBytes(((K3 - ssWidth) * 4) + 2)) +
+                               (CKernelArray(0)(2) * SourceBytes(((K3 - ssWidth + 1) * 4) + 2)) + (CKernelArray(1)(0) * SourceBytes(((K3 - 1) * 4) + 2)) +
+                               (CKernelArray(1)(1) * SourceBytes(((K3 + 0) * 4) + 2)) + (CKernelArray(1)(2) * SourceBytes(((K3 + 1) * 4) + 2)) +
+                               (CKernelArray(2)(0) * SourceBytes(((K3 + ssWidth - 1) * 4) + 2)) + (CKernelArray(2)(1) * SourceBytes(((K3 + ssWidth) * 4) + 2)) +
+                               (CKernelArray(2)(2) * SourceBytes(((K3 + ssWidth + 1) * 4) + 2)))
                 sC = CInt(sC / CDivisor)
                 If sC < 0 Then
                     sC = 0
@@ -158,10 +158,10 @@ Friend Class Filters
                 If sC > 255 Then
                     sC = 255
                 End If
-                Stride0Bytes((K3 * 4) + 2) = sC
+                PixelBytes((K3 * 4) + 2) = sC
             Next
         Next
-        System.Runtime.InteropServices.Marshal.Copy(Stride0Bytes, 0, sourcePath, Stride0Bytes.Length)
+        System.Runtime.InteropServices.Marshal.Copy(PixelBytes, 0, sourceScan0, PixelBytes.Length)
         srcBmp.UnlockBits(srcBV)
         Return srcBmp
     End Function
@@ -778,8 +778,8 @@ Friend Class Filters
                         ' Each channel is multiplied by NewColor's channel / 255, so white leaves
                         ' the colours unchanged.
                         OutQ._B(X, Y) = Normalize(NewColor.B / 255 * Quad._B(X, Y))
-                        OutQ._G(X, Y) = Normalize(NewColor.G / 255 * Quad._G(X, Y) / 1)
-                        OutQ._R(X, Y) = Normalize(NewColor.R / 255 * Quad._R(X, Y) / 1)
+                        OutQ._G(X, Y) = Normalize(NewColor.G / 255 * Quad._G(X, Y))
+                        OutQ._R(X, Y) = Normalize(NewColor.R / 255 * Quad._R(X, Y))
                     Next
                 Next
                 Return OutQ
