@@ -19,14 +19,14 @@ Public Class FrmAnalysis
     Private Sub FrmAnalysis_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Set PictureBox and Other Details
         Me.PictureBox1.Image = FrmMain._ImageFile._BMP
-        Me.iWidth.Text = "" & Me.PictureBox1.Image.Width.ToString
-        Me.iHeight.Text = "" & Me.PictureBox1.Image.Height.ToString
+        Me.iWidth.Text = Me.PictureBox1.Image.Width.ToString
+        Me.iHeight.Text = Me.PictureBox1.Image.Height.ToString
 
         ' The file is opened only for its pixel format. Using releases it right away.
         Using ImageTmp As Image = Image.FromFile(FrmMain._ImageFile._Filename)
-            Me.iColorDepth.Text = "" & ImageTmp.PixelFormat.ToString.Replace("Format", "")
+            Me.iColorDepth.Text = ImageTmp.PixelFormat.ToString.Replace("Format", "")
         End Using
-        Me.OFileSize.Text = "" & NormalizeByte(New System.IO.FileInfo(FrmMain._ImageFile._Filename).Length)
+        Me.OFileSize.Text = NormalizeByte(New System.IO.FileInfo(FrmMain._ImageFile._Filename).Length)
 
         ' Setting this fires the shared handler while iFormat still has no selection. Quality is
         ' then hidden, so the handler exits early.
@@ -71,15 +71,15 @@ Public Class FrmAnalysis
         Me.UploadGridView.Rows.Item(0).Cells(0).Value = "Modem (56Kbps)"
         ' Bytes divided by bytes per second, taking 1 Kbps as 1024 bit/s. For example, 56 Kbps is
         ' 7168 B/s, so 71680 bytes take 10.0 s.
-        Me.UploadGridView.Rows.Item(0).Cells(1).Value = "" & Math.Round((imgSize / ((56 * Math.Pow(2, 10)) / 8)), 1).ToString
+        Me.UploadGridView.Rows.Item(0).Cells(1).Value = Math.Round((imgSize / ((56 * Math.Pow(2, 10)) / 8)), 1).ToString
         Me.UploadGridView.Rows.Item(1).Cells(0).Value = "ISDN (128Kbps)"
-        Me.UploadGridView.Rows.Item(1).Cells(1).Value = "" & Math.Round((imgSize / ((128 * Math.Pow(2, 10)) / 8)), 1).ToString
+        Me.UploadGridView.Rows.Item(1).Cells(1).Value = Math.Round((imgSize / ((128 * Math.Pow(2, 10)) / 8)), 1).ToString
         Me.UploadGridView.Rows.Item(2).Cells(0).Value = "ADSL (3Mbps)"
-        Me.UploadGridView.Rows.Item(2).Cells(1).Value = "" & Math.Round((imgSize / ((3 * Math.Pow(2, 20)) / 8)), 1).ToString
+        Me.UploadGridView.Rows.Item(2).Cells(1).Value = Math.Round((imgSize / ((3 * Math.Pow(2, 20)) / 8)), 1).ToString
         Me.UploadGridView.Rows.Item(3).Cells(0).Value = "Broadband (7Mbps)"
-        Me.UploadGridView.Rows.Item(3).Cells(1).Value = "" & Math.Round((imgSize / ((7 * Math.Pow(2, 20)) / 8)), 1).ToString
+        Me.UploadGridView.Rows.Item(3).Cells(1).Value = Math.Round((imgSize / ((7 * Math.Pow(2, 20)) / 8)), 1).ToString
         Me.UploadGridView.Rows.Item(4).Cells(0).Value = "T1 (1.54Mbps)"
-        Me.UploadGridView.Rows.Item(4).Cells(1).Value = "" & Math.Round((imgSize / ((1.544 * Math.Pow(2, 20)) / 8)), 1).ToString
+        Me.UploadGridView.Rows.Item(4).Cells(1).Value = Math.Round((imgSize / ((1.544 * Math.Pow(2, 20)) / 8)), 1).ToString
 
         Me.UploadGridView.Rows.Item(0).Selected = False
         Me.BtnDone.Focus()
@@ -88,11 +88,11 @@ Public Class FrmAnalysis
     Private Function NormalizeByte(ByVal _val As System.Int64) As String
         ' Comparisons are strict, so exactly 1024 shows as "1024 B".
         If _val > Math.Pow(2, 30) Then
-            Return "" & Math.Round(_val / Math.Pow(2, 30), 1).ToString & " GB"
+            Return Math.Round(_val / Math.Pow(2, 30), 1).ToString & " GB"
         ElseIf _val > Math.Pow(2, 20) Then
-            Return "" & Math.Round(_val / Math.Pow(2, 20), 1).ToString & " MB"
+            Return Math.Round(_val / Math.Pow(2, 20), 1).ToString & " MB"
         ElseIf _val > Math.Pow(2, 10) Then
-            Return "" & Math.Round(_val / Math.Pow(2, 10), 1).ToString & " KB"
+            Return Math.Round(_val / Math.Pow(2, 10), 1).ToString & " KB"
         End If
         Return _val.ToString & " B"
     End Function

@@ -42,7 +42,7 @@ Public Class FrmBlur
         If IsUneditedSet Then
             ' Swaps the reduced preview for a full-size copy so the next render produces EditedBMP
             ' at the original resolution before it is handed to the main form.
-            UneditedBMP = CType(OriginalBMP.Clone, Bitmap)
+            UneditedBMP = OriginalBMP.Clone
             RefreshImage()
             FrmMain._ImageFile._BMP = OriginalBMP
             FrmMain._ImageFile.SetImage(EditedBMP)

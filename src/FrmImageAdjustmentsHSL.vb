@@ -71,9 +71,9 @@ Public Class FrmImageAdjustmentsHSL
         If IsUneditedSet Then
             ' Swapping in the full-size original makes RefreshImage render at full resolution
             ' rather than at preview size.
-            UneditedBMP = CType(OriginalBMP.Clone, Bitmap)
+            UneditedBMP = OriginalBMP.Clone
             RefreshImage()
-            FrmMain._ImageFile._BMP = CType(OriginalBMP.Clone, Bitmap)
+            FrmMain._ImageFile._BMP = OriginalBMP.Clone
             FrmMain._ImageFile.SetImage(EditedBMP)
             ' Clearing this stops VisibleChanged from restoring the original once the edited image
             ' has been handed over.

@@ -404,8 +404,8 @@ Public Class ImageFile
         ' row is the index of the first pixel of each row. The first and last rows and columns are
         ' skipped so every neighbour stays inside the buffer, and those border pixels keep their
         ' original values.
-        For row As Int32 = CInt(_Width * 1) To CInt((_Height - 2) * _Width) Step _Width
-            For col As Int32 = CInt(row + 1) To CInt(row + _Width - 2)
+        For row As Int32 = _Width To (_Height - 2) * _Width Step _Width
+            For col As Int32 = row + 1 To row + _Width - 2
                 _Temp = (CInt(sharpen(0)(0) * _TempValue(((col - _Width) - 1) * 4) + _
                           sharpen(0)(1) * _TempValue(((col - _Width)) * 4) + _
                           sharpen(0)(2) * _TempValue(((col - _Width) + 1) * 4) + _
