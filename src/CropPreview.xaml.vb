@@ -89,24 +89,22 @@ Partial Public Class CropPreview
 
     Private Sub MainGrid_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Input.MouseEventArgs) Handles ImageCanvas.MouseMove, SelectionCanvas.MouseMove
         If Me.IsSelectionInProgress Then
-            If Me.IsSelectionInProgress = True Then
-                Me.SelectionRectangle.Width = Math.Abs(e.GetPosition(ImageCanvas).X - Me.InitialPoint.X)
-                Me.SelectionRectangle.Height = Math.Abs(e.GetPosition(ImageCanvas).Y - Me.InitialPoint.Y)
-                ' A sign of -1 mirrors the rectangle about the anchor, so dragging left or up
-                ' still draws from the start point.
-                Me.SelectionRectangle.RenderTransform = New System.Windows.Media.ScaleTransform(Math.Sign(e.GetPosition(ImageCanvas).X - Me.InitialPoint.X), Math.Sign(e.GetPosition(ImageCanvas).Y - Me.InitialPoint.Y))
-                ' _Rect is kept normalized to the top-left corner with a non-negative size,
-                ' whichever way the drag goes.
-                Me._Rect.X = Me.InitialPoint.X
-                Me._Rect.Y = Me.InitialPoint.Y
-                Me._Rect.Width = Me.SelectionRectangle.Width
-                Me._Rect.Height = Me.SelectionRectangle.Height
-                If e.GetPosition(ImageCanvas).X - Me.InitialPoint.X < 0 Then
-                    Me._Rect.X = e.GetPosition(ImageCanvas).X
-                End If
-                If e.GetPosition(ImageCanvas).Y - Me.InitialPoint.Y < 0 Then
-                    Me._Rect.Y = e.GetPosition(ImageCanvas).Y
-                End If
+            Me.SelectionRectangle.Width = Math.Abs(e.GetPosition(ImageCanvas).X - Me.InitialPoint.X)
+            Me.SelectionRectangle.Height = Math.Abs(e.GetPosition(ImageCanvas).Y - Me.InitialPoint.Y)
+            ' A sign of -1 mirrors the rectangle about the anchor, so dragging left or up
+            ' still draws from the start point.
+            Me.SelectionRectangle.RenderTransform = New System.Windows.Media.ScaleTransform(Math.Sign(e.GetPosition(ImageCanvas).X - Me.InitialPoint.X), Math.Sign(e.GetPosition(ImageCanvas).Y - Me.InitialPoint.Y))
+            ' _Rect is kept normalized to the top-left corner with a non-negative size,
+            ' whichever way the drag goes.
+            Me._Rect.X = Me.InitialPoint.X
+            Me._Rect.Y = Me.InitialPoint.Y
+            Me._Rect.Width = Me.SelectionRectangle.Width
+            Me._Rect.Height = Me.SelectionRectangle.Height
+            If e.GetPosition(ImageCanvas).X - Me.InitialPoint.X < 0 Then
+                Me._Rect.X = e.GetPosition(ImageCanvas).X
+            End If
+            If e.GetPosition(ImageCanvas).Y - Me.InitialPoint.Y < 0 Then
+                Me._Rect.Y = e.GetPosition(ImageCanvas).Y
             End If
         End If
     End Sub

@@ -69,33 +69,29 @@ Public Class FrmAlpha
         ' At 100 there is nothing to apply.
         BtnOK.Enabled = IsUneditedSet And AlphaTrackBar.Value < 100
         If IsUneditedSet Then
-            Try
-                EditedBMP = New Bitmap(UneditedBMP.Width, UneditedBMP.Height)
-                Dim g As Graphics = Graphics.FromImage(EditedBMP)
-                g.Clear(Color.Transparent)
+            EditedBMP = New Bitmap(UneditedBMP.Width, UneditedBMP.Height)
+            Dim g As Graphics = Graphics.FromImage(EditedBMP)
+            g.Clear(Color.Transparent)
 
-                ' Only the alpha row is scaled. At 40 the factor is 0.4, so a pixel with alpha 255
-                ' comes out at about 102.
-                Dim colorMatrix As ColorMatrix = New ColorMatrix(New Single()() _
-                    {New Single() {1, 0, 0, 0, 0},
-                    New Single() {0, 1, 0, 0, 0},
-                    New Single() {0, 0, 1, 0, 0},
-                    New Single() {0, 0, 0, CSng(AlphaTrackBar.Value / 100), 0},
-                    New Single() {0, 0, 0, 0, 1}})
-                Dim ImgAtt As ImageAttributes = New ImageAttributes
-                ImgAtt.SetColorMatrix(colorMatrix)
-                g.DrawImage(UneditedBMP, New Rectangle(0, 0, UneditedBMP.Width, UneditedBMP.Height),
-                            0, 0, UneditedBMP.Width, UneditedBMP.Height,
-                            GraphicsUnit.Pixel, ImgAtt)
+            ' Only the alpha row is scaled. At 40 the factor is 0.4, so a pixel with alpha 255
+            ' comes out at about 102.
+            Dim colorMatrix As ColorMatrix = New ColorMatrix(New Single()() _
+                {New Single() {1, 0, 0, 0, 0},
+                New Single() {0, 1, 0, 0, 0},
+                New Single() {0, 0, 1, 0, 0},
+                New Single() {0, 0, 0, CSng(AlphaTrackBar.Value / 100), 0},
+                New Single() {0, 0, 0, 0, 1}})
+            Dim ImgAtt As ImageAttributes = New ImageAttributes
+            ImgAtt.SetColorMatrix(colorMatrix)
+            g.DrawImage(UneditedBMP, New Rectangle(0, 0, UneditedBMP.Width, UneditedBMP.Height),
+                        0, 0, UneditedBMP.Width, UneditedBMP.Height,
+                        GraphicsUnit.Pixel, ImgAtt)
 
-                FrmMain._ImageFile._BMP = EditedBMP
-                FrmMain._ImageFile.ImagePreview.Image = EditedBMP
-                FrmMain._ImageFile.Refresh()
-                g.Dispose()
-                ImgAtt.Dispose()
-            Catch ex As Exception
-                Throw
-            End Try
+            FrmMain._ImageFile._BMP = EditedBMP
+            FrmMain._ImageFile.ImagePreview.Image = EditedBMP
+            FrmMain._ImageFile.Refresh()
+            g.Dispose()
+            ImgAtt.Dispose()
         End If
     End Sub
 #End Region

@@ -366,9 +366,6 @@ Public Class FrmImageAdjustmentsHSL
         If Not (Asc(e.KeyChar) = 8) And Not (Asc(e.KeyChar) = 45) AndAlso ((Asc(e.KeyChar) < 48) Or (Asc(e.KeyChar) > 57)) Then e.Handled = True
     End Sub
 
-    Private Sub N_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles HueTB.KeyPress, SatTB.KeyPress, LumTB.KeyPress
-    End Sub
-
 #End Region
 
 End Class

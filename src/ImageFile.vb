@@ -223,10 +223,8 @@ Public Class ImageFile
         TEMP_GRAPHIC.InterpolationMode = InterpolationMode.HighQualityBicubic
         TEMP_GRAPHIC.Clear(Color.Transparent)
         TEMP_GRAPHIC.DrawImage(_BMP, New Rectangle(0, 0, _CropPreview.GetRectangle().Width, _CropPreview.GetRectangle().Height), _CropPreview.GetRectangle(), GraphicsUnit.Pixel)
-        ' SetImage keeps the clone, which is why TEMP_BMP can be disposed afterwards.
-        SetImage(TEMP_BMP.Clone())
+        SetImage(TEMP_BMP)
         TEMP_GRAPHIC.Dispose()
-        TEMP_BMP.Dispose()
     End Sub
     Protected Friend Sub RotateFlip(ByVal _Operation As String)
         Dim TEMP_BMP As Bitmap = _BMP.Clone
