@@ -158,21 +158,21 @@ Public Class FrmResize
     ''' or 5.08 cm. An unknown unit returns -1.
     ''' </summary>
     Protected Friend Function ConvertPixelTo(ByVal _Unit As String, ByVal _PXValue As Double, Optional ByVal IsWidth As Boolean = True) As Double
-        Dim _CurrentInputCombinedSize As Double
+        Dim _OriginalDimension As Double
         Dim _DPI As Single
         If IsWidth Then
             _DPI = DPI_X
-            _CurrentInputCombinedSize = OriginalSize.Width
+            _OriginalDimension = OriginalSize.Width
 
         Else
             _DPI = DPI_Y
-            _CurrentInputCombinedSize = OriginalSize.Height
+            _OriginalDimension = OriginalSize.Height
         End If
         Select Case _Unit
             Case "Pixels"
                 Return Math.Round(_PXValue, 0)
             Case "Percent"
-                Return Math.Round(_PXValue * 100 / _CurrentInputCombinedSize, 1)
+                Return Math.Round(_PXValue * 100 / _OriginalDimension, 1)
             Case "Millimeters"
                 Return Math.Round(_PXValue * 25.4 / _DPI, 2)
             Case "Centimeters"
@@ -189,19 +189,19 @@ Public Class FrmResize
     ''' an 800-pixel width is 400. An unknown unit returns -1.
     ''' </summary>
     Protected Friend Function ConvertToPixel(ByVal _unit As String, ByVal _Value As Double, Optional ByVal IsWidth As Boolean = True) As Integer
-        Dim _CurrentMaximumInputCombinedSize As Double, _DPI As Single
+        Dim _OriginalDimension As Double, _DPI As Single
         If IsWidth Then
             _DPI = DPI_X
-            _CurrentMaximumInputCombinedSize = OriginalSize.Width
+            _OriginalDimension = OriginalSize.Width
         Else
             _DPI = DPI_Y
-            _CurrentMaximumInputCombinedSize = OriginalSize.Height
+            _OriginalDimension = OriginalSize.Height
         End If
         Select Case _unit
             Case "Pixels"
                 Return _Value
             Case "Percent"
-                Return Math.Round(_Value * _CurrentMaximumInputCombinedSize / 100, 0)
+                Return Math.Round(_Value * _OriginalDimension / 100, 0)
             Case "Millimeters"
                 Return Math.Round(_Value * _DPI / 25.4, 0)
             Case "Centimeters"
